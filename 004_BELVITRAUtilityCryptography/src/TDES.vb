@@ -1,0 +1,16 @@
+Imports System.Runtime.InteropServices
+
+
+''' <summary>
+''' ZeroMemory clears size bytes at addr; a size past the buffer overwrites adjacent memory.
+''' </summary>
+Friend Class TDES
+
+    'Convert a string to utf8 bytes used for transformation
+    Dim utf8 As New System.Text.UTF8Encoding()
+
+    'the function to zero memory space when deallocated
+    Friend Declare Sub ZeroMemory Lib "kernel32" Alias "RtlZeroMemory" _
+    (ByVal addr As IntPtr, ByVal size As Int32)
+
+End Class

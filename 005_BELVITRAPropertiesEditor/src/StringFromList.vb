@@ -1,0 +1,13 @@
+Imports System.ComponentModel
+Imports System.ComponentModel.Design
+
+''' <summary>
+''' StringList is Shared, so every property using this converter sees one list.
+''' </summary>
+Friend Class StringFromList
+    Inherits StringConverter
+
+    ' Sets the list of lines that will appear in the drop-down list.
+    Public Shared Property StringList As List(Of String)
+
+End Class

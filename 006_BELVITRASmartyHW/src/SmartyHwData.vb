@@ -1,0 +1,38 @@
+Partial Class SmartyHwData
+    Implements ICloneable
+
+#Region "Property"
+#Region "Header"
+    Friend Property InternalNumber As Byte
+    Friend Property Type As Byte
+    Friend Property Number As Byte
+    ''' <summary>
+    ''' Nothing here ties Length to Bytes.Length.
+    ''' </summary>
+    Friend Property Length As Integer
+#End Region
+
+#Region "Data"
+    Friend Property Bytes As Byte()
+    Friend Property Checksum32Bit As UInteger
+#End Region
+#End Region
+
+End Class
+
+
+Partial Class SmartyHwDataList
+    Inherits List(Of SmartyHwData)
+    Implements ICloneable
+
+#Region "Property"
+    ''' <summary>
+    ''' A single byte for the whole list, separate from each block's 32-bit checksum.
+    ''' </summary>
+    Friend Property Checksum As Byte
+    Public Property FromBinFile As Boolean
+    Public Property BinFileName As String
+#End Region
+
+
+End Class
