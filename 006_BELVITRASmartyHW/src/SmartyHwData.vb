@@ -18,6 +18,12 @@ Partial Class SmartyHwData
 #End Region
 #End Region
 
+    Public Function Clone() As Object Implements ICloneable.Clone
+        Dim copy As SmartyHwData = DirectCast(MemberwiseClone(), SmartyHwData)
+        If Bytes IsNot Nothing Then copy.Bytes = DirectCast(Bytes.Clone(), Byte())
+        Return copy
+    End Function
+
 End Class
 
 
@@ -34,5 +40,12 @@ Partial Class SmartyHwDataList
     Public Property BinFileName As String
 #End Region
 
+    Public Function Clone() As Object Implements ICloneable.Clone
+        Dim copy As New SmartyHwDataList With {.Checksum = Checksum, .FromBinFile = FromBinFile, .BinFileName = BinFileName}
+        For Each block As SmartyHwData In Me
+            copy.Add(DirectCast(block.Clone(), SmartyHwData))
+        Next
+        Return copy
+    End Function
 
 End Class
