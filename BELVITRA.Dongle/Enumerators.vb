@@ -45,7 +45,7 @@ Friend Module Enumerators
         ''' Values must stay equal to DongleTypeEnum so a cast between the two enums keeps the
         ''' same type.
         ''' </summary>
-        SmartyUDCsw_Bas_Main = 1
+        SmartyUDCsw_Bas_Main = DongleTypeEnum.SmartyUDCsw_Bas_Main
         SmartyUDCsw_____Vehi
         UDCProRT____Bas_Main
         WarpTuning__Bas_Main
